@@ -1,0 +1,2 @@
+CREATE TABLE Logins (LoginID, [Password]);
+INSERT INTO Logins VALUES ('admin', 'admin');
