@@ -37,6 +37,7 @@ Public Class changepass
     End Sub
 
     Private Sub butSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSubmit.Click
+        If Not IsValid Then Exit Sub
         Dim strSQL As String = "SELECT [Password] FROM Logins WHERE LoginID='" & Replace(CStr(Session("LoginID")), "'", "''") & "'"
 
         Try

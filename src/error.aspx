@@ -1,1 +1,1 @@
-<%@ Page AutoEventWireup="false" Inherits="DrameNia.error" %>
+<%@ Page Inherits="DrameNia.error" %>

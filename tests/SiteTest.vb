@@ -19,6 +19,7 @@ Public Class SiteTest
         Try
             Threading.Thread.Sleep(10000)
             Post("default.aspx", "txtLoginID=admin&butLogin=x")
+            Post("changepass.aspx", "txtPassword=admin&butSubmit=x")
             StringAssert.Contains(Post("changepass.aspx", Change), "successful")
             StringAssert.Contains(Post("changepass.aspx", Change), "Invalid password")
             IO.File.Delete(Db)
